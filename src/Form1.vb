@@ -1183,9 +1183,13 @@ Partial Public Class Form1
             ReDim 召喚術師(0)
             csvFileFullPath = My.Settings.csvFilePath & "\ユニット.csv"
 
+            ' Mono repaints the list on every Add, and DrawItem would read rows of カード not yet
+            ' loaded, so redrawing waits until the catalogue is rebuilt.
+            lstCardName.BeginUpdate()
             lstCardName.Items.Clear()
             cboFindTarget.Items.Clear()
             MakeCardList()
+            lstCardName.EndUpdate()
             SortDeck()
         End If
     End Sub
@@ -1213,6 +1217,14 @@ Partial Public Class Form1
     Private Sub lstDeck_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDeck.Leave
         ' Clearing the selection on leave means no deck entry stays highlighted.
         lstDeck.SelectedIndex = -1
+    End Sub
+
+    ' マウスの左ボタンが押されたときの処理
+    Private Sub lstCardName_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        ' マウスの左ボタンが押された位置を保持
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseDownPoint = New Point(e.X, e.Y)
+        End If
     End Sub
 
     ' マウスの左ボタンが離されたときの処理
