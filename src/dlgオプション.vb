@@ -8,6 +8,7 @@ Public Class dlgオプション
 
     Private Sub btn参照_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn参照.Click
         FolderBrowserDialog1.Description = "カードリストが存在するフォルダを選択してください。"
+        FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
         FolderBrowserDialog1.SelectedPath = txtカードリスト.Text
         FolderBrowserDialog1.ShowNewFolderButton = False
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
