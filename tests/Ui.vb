@@ -21,6 +21,18 @@ Module Ui
         Return f
     End Function
 
+    ''' <summary>Adds catalogue rows to the deck by double-clicking them.</summary>
+    Sub Add(f As Form1, ParamArray rows As Integer())
+        For Each row In rows
+            f.lstCardName.SelectedIndex = row
+            Raise(f.lstCardName, "OnDoubleClick", EventArgs.Empty)
+        Next
+    End Sub
+
+    Function Deck(f As Form1) As String()
+        Return f.lstDeck.Items.Cast(Of String)().ToArray()
+    End Function
+
     Sub Raise(c As Control, name As String, e As EventArgs)
         c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
