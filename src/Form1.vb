@@ -1255,6 +1255,9 @@ Partial Public Class Form1
             If index < 0 Then Return
             ' ドラッグする値の取得
             Dim value = CStr(list.Items(index))
+            ' The list still holds the mouse capture from the press; under Mono the release that
+            ' should drop then goes to the list instead of ending the drag.
+            list.Capture = False
             ' ドラッグの開始
             Dim dropEffect = list.DoDragDrop( _
                 value, _

@@ -46,9 +46,8 @@ Public Class DeckTests
             Application.DoEvents()
             Dim card = f.lstCardName.PointToScreen(f.lstCardName.GetItemRectangle(1).Location + New Size(10, 5))
             Dim target = f.lstDeck.PointToScreen(New Point(60, 60))
-            ' Mono may miss the release that ends a drag; the last click then drops.
             Dim mouse = Process.Start("xdotool", $"mousemove {card.X} {card.Y} mousedown 1 mousemove {card.X + 10} {card.Y + 10} sleep 0.3 " &
-                                      $"mousemove {target.X} {target.Y} sleep 0.3 mousemove {target.X + 2} {target.Y + 2} sleep 0.3 mouseup 1 sleep 0.5 click 1")
+                                      $"mousemove {target.X} {target.Y} sleep 0.3 mousemove {target.X + 2} {target.Y + 2} sleep 0.3 mouseup 1")
             Dim until = Date.Now.AddSeconds(10)
             Do Until f.lstDeck.Items.Count > 0 OrElse Date.Now > until
                 Application.DoEvents()
