@@ -214,6 +214,7 @@ Partial Public Class Form1
         If File.Exists(csvFileFullPath) = False Then
             MessageBox.Show(csvFileFullPath & " が見つかりませんでした。")
             Me.Close()
+            GoTo 読込終了
         End If
         
         '戦闘スペル
@@ -294,6 +295,7 @@ Partial Public Class Form1
         If File.Exists(csvFileFullPath) = False Then
             MessageBox.Show(csvFileFullPath & " が見つかりませんでした。")
             Me.Close()
+            GoTo 読込終了
         End If
         
         '消耗品
@@ -373,6 +375,7 @@ Partial Public Class Form1
         If File.Exists(csvFileFullPath) = False Then
             MessageBox.Show(csvFileFullPath & " が見つかりませんでした。")
             Me.Close()
+            GoTo 読込終了
         End If
         
         '装備品
@@ -450,6 +453,7 @@ Partial Public Class Form1
         If File.Exists(csvFileFullPath) = False Then
             MessageBox.Show(csvFileFullPath & " が見つかりませんでした。")
             Me.Close()
+            GoTo 読込終了
         End If
         
         '地形
@@ -523,6 +527,9 @@ Partial Public Class Form1
             i += 1
         Next
 
+        ' A list that is missing while the close is cancelled ends the loading here, with the rows
+        ' read so far.
+読込終了:
         ' Selecting row 0 shows its details through SelectedIndexChanged.
         lstCardName.SelectedIndex = 0
         

@@ -33,6 +33,23 @@ Public Class CatalogueTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Load_WithASpellListMissing_AndTheCloseCancelled_KeepsTheUnitsAndTheSearch()
+        Dim said As String = Nothing
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        IO.File.Copy(IO.Path.Combine(DataDir, "ユニット.csv"), IO.Path.Combine(dir, "ユニット.csv"))
+        Using f = Open(dir, {Sub(d)
+                                 said = MessageText(d)
+                                 d.Close()
+                             End Sub,
+                             Sub(d) d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()})
+            Assert.Equal(dir & "\戦闘スペル.csv が見つかりませんでした。", said)
+            Assert.Equal(Catalogue.Take(5), f.lstCardName.Items.Cast(Of String)())
+            Assert.Equal(0, f.lstCardName.SelectedIndex)
+            Assert.Equal(22, f.cboFindTarget.Items.Count)
+        End Using
+    End Sub
+
     ''' <summary>The colour of the most saturated ink that DrawItem puts on a row.</summary>
     Private Shared Function Ink(f As Form1, index As Integer) As Color
         Using bmp As New Bitmap(200, 20), g = Graphics.FromImage(bmp)
