@@ -1147,11 +1147,12 @@ Partial Public Class Form1
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
-        ' Each line is looked up by card name. Lines that match no catalogue row are skipped, and
-        ' the deck is cleared only after the file has been read.
+        ' Each line but the last is looked up by card name. Lines that match no catalogue row are
+        ' skipped, and the deck is cleared only after the file has been read. The last line holds
+        ' the summoner, as Save writes it.
         Dim line() As String = System.IO.File.ReadAllLines(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ClrDeck()
-        For j = 0 To line.Length() - 1
+        For j = 0 To line.Length() - 2
             For i = 0 To カード.Length() - 1
                 If カード(i)(0) = line(j) Then
                     Select Case カード(i)(11)
@@ -1164,6 +1165,9 @@ Partial Public Class Form1
                 End If
             Next
         Next
+        If line.Length() > 0 Then
+            txt召喚術師.Text = line(line.Length() - 1)
+        End If
         txtデック枚数.Text = lstDeck.Items.Count()
         SortDeck()
         Me.Text = Tag.ToString & " - " & System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)

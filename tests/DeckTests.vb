@@ -126,15 +126,16 @@ Public Class DeckTests
     End Sub
 
     <Fact>
-    Public Sub Open_RebuildsTheSortedDeck_SkippingUnknownNames()
+    Public Sub Open_RebuildsTheSortedDeck_SkippingUnknownNames_TheLastLineIsTheSummoner()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".dec")
-        IO.File.WriteAllLines(path, {"癒しの水", "知らないカード", "水辺の騎士", "炎の小鬼", ""}, ShiftJis)
+        IO.File.WriteAllLines(path, {"癒しの水", "知らないカード", "水辺の騎士", "炎の小鬼", "召喚術師ガイア"}, ShiftJis)
         Using f = Open()
             f.TabControl1.SelectedTab = f.TabPage2
             Answer(Sub(d) ChooseFile(d, path))
             f.btnOpenDeck.PerformClick()
             Assert.Equal({"炎の小鬼", "水辺の騎士", "癒しの水"}, Deck(f))
             Assert.Equal("3", f.txtデック枚数.Text)
+            Assert.Equal("召喚術師ガイア", f.txt召喚術師.Text)
             Assert.Equal("Monster Collection Deck Builder - " & IO.Path.GetFileNameWithoutExtension(path), f.Text)
             Assert.Same(f.TabPage2, f.TabControl1.SelectedTab)
         End Using
