@@ -549,14 +549,11 @@ Partial Public Class Form1
         txtカード名.Text = カード(i)(0)
         txt種族.Text = カード(i)(1)
         txtブロック.Text = カード(i)(2)
-        カード(i)(3) = カード(i)(3).Replace("○", "●")
-        カード(i)(3) = カード(i)(3).Replace("△", "▲")
-        カード(i)(3) = カード(i)(3).Replace("◇", "◆")
-        カード(i)(3) = カード(i)(3).Replace("☆", "★")
-        ' The filled marks written just above are stored back into カード. Once a card has been
-        ' shown, its column 3 holds only filled marks, and a search for hollow ones no longer
-        ' finds it.
-        txt出現頻度.Text = カード(i)(3)
+        ' The rarity is shown with filled marks; カード keeps the marks the list gives, for the search.
+        txt出現頻度.Text = カード(i)(3).Replace("○", "●")
+        txt出現頻度.Text = txt出現頻度.Text.Replace("△", "▲")
+        txt出現頻度.Text = txt出現頻度.Text.Replace("◇", "◆")
+        txt出現頻度.Text = txt出現頻度.Text.Replace("☆", "★")
         txtレベル.Text = カード(i)(4)
         ' A column 5 value of "可" shows the level in white on black.
         If カード(i)(5) = "可" Then
