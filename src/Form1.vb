@@ -1075,6 +1075,7 @@ Partial Public Class Form1
         e.Graphics.DrawString _
             (lstDeck.Items(e.Index).ToString, e.Font, myBrush, _
             e.Bounds, StringFormat.GenericDefault)
+        myBrush.Dispose()
     End Sub
 
     Private Sub lstCardName_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lstCardName.DrawItem
@@ -1108,6 +1109,7 @@ Partial Public Class Form1
         e.Graphics.DrawString _
             (lstCardName.Items(e.Index).ToString, e.Font, myBrush, _
             e.Bounds, StringFormat.GenericDefault)
+        myBrush.Dispose()
     End Sub
 
 #End Region
