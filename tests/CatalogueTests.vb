@@ -38,6 +38,7 @@ Public Class CatalogueTests
         Dim said As String = Nothing
         Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         IO.File.Copy(IO.Path.Combine(DataDir, "ユニット.csv"), IO.Path.Combine(dir, "ユニット.csv"))
+        Global.mcdb.My.MySettings.Default.m_EndChkMsgBoxShow = True
         Using f = Open(dir, {Sub(d)
                                  said = MessageText(d)
                                  d.Close()
