@@ -550,10 +550,7 @@ Partial Public Class Form1
         txt種族.Text = カード(i)(1)
         txtブロック.Text = カード(i)(2)
         ' The rarity is shown with filled marks; カード keeps the marks the list gives, for the search.
-        txt出現頻度.Text = カード(i)(3).Replace("○", "●")
-        txt出現頻度.Text = txt出現頻度.Text.Replace("△", "▲")
-        txt出現頻度.Text = txt出現頻度.Text.Replace("◇", "◆")
-        txt出現頻度.Text = txt出現頻度.Text.Replace("☆", "★")
+        txt出現頻度.Text = カード(i)(3).Replace("○", "●").Replace("△", "▲").Replace("◇", "◆").Replace("☆", "★")
         txtレベル.Text = カード(i)(4)
         ' A column 5 value of "可" shows the level in white on black.
         If カード(i)(5) = "可" Then
