@@ -1,6 +1,6 @@
 Imports mcdb
 
-''' <summary>Jobs 1 to 3: loading the catalogue, showing a card, searching.</summary>
+''' <summary>Loading the catalogue, showing a card, searching.</summary>
 Public Class CatalogueTests
     Public Shared ReadOnly Catalogue As String() = {
         "■■■ユニット■■■", "炎の小鬼", "水辺の騎士", "火吹き蜥蜴", "蒸気の精霊",

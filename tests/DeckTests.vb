@@ -1,6 +1,6 @@
 Imports mcdb
 
-''' <summary>Jobs 4 to 8: adding, using, clearing, saving and opening the deck.</summary>
+''' <summary>Adding, using, clearing, saving and opening the deck.</summary>
 Public Class DeckTests
     <Fact>
     Public Sub DoubleClickingACard_AddsIt_AHeadingRowIsIgnored()

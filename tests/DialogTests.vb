@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports mcdb
 
-''' <summary>Jobs 9 and 10: the options dialog and the about box.</summary>
+''' <summary>The options dialog and the about box.</summary>
 Public Class DialogTests
     Private Shared ReadOnly Settings As Global.mcdb.My.MySettings = Global.mcdb.My.MySettings.Default
 

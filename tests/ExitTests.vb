@@ -1,8 +1,8 @@
 Imports System.Security.Cryptography
 
 ''' <summary>
-''' Job 11. Form1_FormClosing ends the process with End, so these run the program as a process of its
-''' own and close it through ファイル → 終了 with xdotool.
+''' Quitting the program. Form1_FormClosing ends the process with End, so these run the program as a
+''' process of its own and close it through ファイル → 終了 with xdotool.
 ''' </summary>
 Public Class ExitTests
     Private Shared Function Xdotool(args As String) As String
