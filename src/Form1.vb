@@ -113,7 +113,7 @@ Partial Public Class Form1
             End If
         End While
 
-        Dim i, j, k, l, m, n, o, p, q, r, s, t As Integer
+        Dim i, j, m As Integer
         Dim oneString As String
         Dim stringArray() As String
         
