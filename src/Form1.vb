@@ -1266,7 +1266,7 @@ Partial Public Class Form1
             ' should drop then goes to the list instead of ending the drag.
             list.Capture = False
             ' ドラッグの開始
-            Dim dropEffect = list.DoDragDrop( _
+            list.DoDragDrop( _
                 value, _
                 DragDropEffects.Copy Or _
                 DragDropEffects.Move Or _
@@ -1293,8 +1293,6 @@ Partial Public Class Form1
     ' ドラッグする値がドロップされる時の処理
     Private Sub lstDeck_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles lstDeck.DragOver
         If e.Data.GetDataPresent(GetType(String)) Then
-        
-            Dim list = DirectCast(sender, ListBox)
             Dim value = CStr(e.Data.GetData(GetType(String)))
 
             ' Headings start with ■ and cannot be dropped. Move is accepted only when the source
@@ -1316,7 +1314,6 @@ Partial Public Class Form1
     ' ドラッグする値がドロッブされた時の処理
     Private Sub lstDeck_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles lstDeck.DragDrop
         If e.Data.GetDataPresent(GetType(String)) Then
-            Dim list = DirectCast(sender, ListBox)
             Dim value = CStr(e.Data.GetData(GetType(String)))
             ' The heading check is repeated here. An accepted drop adds the name and re-sorts,
             ' just like a double-click.
