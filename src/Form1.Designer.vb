@@ -48,7 +48,7 @@ Partial Class Form1
         Me.txt備考 = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.FairuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ファイルFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.デックを開くOToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.デックを保存SToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
@@ -358,19 +358,19 @@ Partial Class Form1
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FairuToolStripMenuItem, Me.編集EToolStripMenuItem, Me.ツールTToolStripMenuItem, Me.ヘルプHToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.編集EToolStripMenuItem, Me.ツールTToolStripMenuItem, Me.ヘルプHToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(794, 24)
         Me.MenuStrip1.TabIndex = 0
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'FairuToolStripMenuItem
+        'ファイルFToolStripMenuItem
         '
-        Me.FairuToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.デックを開くOToolStripMenuItem, Me.デックを保存SToolStripMenuItem, Me.ToolStripSeparator1, Me.終了XToolStripMenuItem})
-        Me.FairuToolStripMenuItem.Name = "FairuToolStripMenuItem"
-        Me.FairuToolStripMenuItem.Size = New System.Drawing.Size(84, 20)
-        Me.FairuToolStripMenuItem.Text = "ファイル(&F)"
+        Me.ファイルFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.デックを開くOToolStripMenuItem, Me.デックを保存SToolStripMenuItem, Me.ToolStripSeparator1, Me.終了XToolStripMenuItem})
+        Me.ファイルFToolStripMenuItem.Name = "ファイルFToolStripMenuItem"
+        Me.ファイルFToolStripMenuItem.Size = New System.Drawing.Size(84, 20)
+        Me.ファイルFToolStripMenuItem.Text = "ファイル(&F)"
         '
         'デックを開くOToolStripMenuItem
         '
@@ -747,7 +747,7 @@ Partial Class Form1
     Friend WithEvents txt備考 As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents FairuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ファイルFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 終了XToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
