@@ -40,8 +40,6 @@ Partial Public Class Form1
         ' since Sleep blocks this thread.
         SplashScreen1.Show()
         My.Application.DoEvents()
-        Thread.Sleep(0)
-        
         Thread.Sleep(2000)
         
         SplashScreen1.Close()
